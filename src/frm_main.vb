@@ -22,7 +22,8 @@ Public Class frm_main
     Private Sub frm_main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             _ftp_client.Dispose()
-            Application.Exit()
+            ' Mono raises FormClosing again from Application.Exit, which would call it without end.
+            If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
         Catch ex As Exception
 
         End Try
@@ -198,7 +199,9 @@ Public Class frm_main
 
             frm_ftp_server.SetMod = True
             frm_ftp_server.SetFTPServer = FTPServer
+            AddHandler frm_ftp_server.UpdateFTPServers, AddressOf UpdateFTPServersEvent
             frm_ftp_server.ShowDialog()
+            RemoveHandler frm_ftp_server.UpdateFTPServers, AddressOf UpdateFTPServersEvent
             frm_ftp_server.Dispose()
         End If
     End Sub
