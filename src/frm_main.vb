@@ -78,13 +78,13 @@ Public Class frm_main
                     last_position = rtb_log.Text.Length
                     rtb_log.AppendText(value & vbNewLine)
                     rtb_log.SelectionStart = last_position
-                    rtb_log.SelectionLength = rtb_log.Text.Length - value.Length
+                    rtb_log.SelectionLength = value.Length
                     rtb_log.SelectionColor = Color.Blue
                 Case Enums.ResponseType.Server
                     last_position_2 = rtb_log.Text.Length
                     rtb_log.AppendText(value & vbNewLine)
                     rtb_log.SelectionStart = last_position_2
-                    rtb_log.SelectionLength = rtb_log.Text.Length - value.Length
+                    rtb_log.SelectionLength = value.Length
                     rtb_log.SelectionColor = Color.Green
             End Select
             ' The caret is moved to the end so the newest line scrolls into view. Later appends

@@ -70,6 +70,13 @@ Public Module App
     Public Sub Press(ByVal _button As Button)
         Dim _dialog = _button.FindForm()
         Click(_button)
+        WaitClosed(_dialog)
+    End Sub
+
+    ''' <summary>
+    ''' Waits until the answered dialog's modal loop has ended, so that the next answer can't find it.
+    ''' </summary>
+    Private Sub WaitClosed(ByVal _dialog As Form)
         WaitFor(Function() Not OnUI(Function() _dialog.Visible))
         OnUI(Sub() Application.DoEvents())
     End Sub
@@ -107,10 +114,12 @@ Public Module App
     ''' </summary>
     Public Function AnswerMessage(Optional ByVal _button As String = "OK") As String
         Dim _box = WaitFor(Function() OnUI(Function() Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible)))
-        Return OnUI(Function()
-                        _box.Controls.OfType(Of Button)().First(Function(b) b.Text = _button).PerformClick()
-                        Return CStr(_box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(_box))
-                    End Function)
+        Dim _text = OnUI(Function()
+                             _box.Controls.OfType(Of Button)().First(Function(b) b.Text = _button).PerformClick()
+                             Return CStr(_box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(_box))
+                         End Function)
+        WaitClosed(_box)
+        Return _text
     End Function
 
     ''' <summary>
@@ -122,6 +131,7 @@ Public Module App
                  _box.Controls.OfType(Of TextBox)().First().Text = _text
                  _box.AcceptButton.PerformClick()
              End Sub)
+        WaitClosed(_box)
     End Sub
 
     ''' <summary>
@@ -133,6 +143,7 @@ Public Module App
                  _box.Controls.OfType(Of ComboBox)().Last(Function(c) c.GetType() Is GetType(ComboBox)).Text = _file
                  _box.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
              End Sub)
+        WaitClosed(_box)
     End Sub
 
     Public Function WriteProfile(ByVal _name As String, ByVal _port As Integer, Optional ByVal _path As String = "/pub") As String

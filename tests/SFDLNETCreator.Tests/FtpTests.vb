@@ -18,6 +18,12 @@ Public Class FtpTests
         Assert.Contains("PASS ********", _log)
         Assert.DoesNotContain(FtpServer.Password, _log)
         Assert.Contains("230 Login successful.", _log)
+        Dim _colors = OnUI(Function() Enumerable.Range(0, 3).Select(Function(i)
+                                                                        Dim _rtb = App.Main().rtb_log
+                                                                        _rtb.Select(_rtb.GetFirstCharIndexFromLine(i) + _rtb.Lines(i).Length - 1, 1)
+                                                                        Return _rtb.SelectionColor.Name
+                                                                    End Function).ToArray())
+        Assert.Equal({"Blue", "Green", "Blue"}, _colors)
     End Sub
 
     <Fact>

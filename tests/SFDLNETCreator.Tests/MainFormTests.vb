@@ -55,6 +55,9 @@ Public Class ExitTests
     <Fact>
     Public Sub J18_Exit_EndsTheProgram()
         Dim _main = App.Main()
+        ' A user clicks once the program is idle. Under Mono the quit message can be lost when the X
+        ' server still reports windows that the tests before closed a moment ago.
+        Threading.Thread.Sleep(3000)
         Click(_main.BeendenToolStripMenuItem)
         WaitFor(Function() Not App.Running)
         Assert.True(_main.IsDisposed)
