@@ -38,6 +38,8 @@ Public Module App
             _thread.IsBackground = True
             _thread.Start()
             _main = WaitFor(Function() Application.OpenForms.OfType(Of frm_main)().ToArray().FirstOrDefault(Function(f) f.Visible AndAlso f.IsHandleCreated))
+            ' As a user, the tests begin once the new window has settled.
+            Thread.Sleep(1000)
             _main.Invoke(New Action(Sub() Application.DoEvents()))
         End If
         Return _main

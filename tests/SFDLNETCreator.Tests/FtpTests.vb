@@ -61,6 +61,10 @@ Public Class FtpTests
         Click(App.Main().ActiveModusToolStripMenuItem)
         WaitListed("b.bin")
         Assert.Contains("EPRT", Log())
+        ' Quick Connect leaves the old client open; when it is collected under Mono while the next
+        ' one connects, that one can stall, so the test disconnects first.
+        Click(App.Main().VerbindungTrennenToolStripMenuItem)
+        WaitFor(Function() Log().Contains("221 Goodbye."))
 
         ClearListAndLog()
         Click(App.Main().PassiveModusToolStripMenuItem)
