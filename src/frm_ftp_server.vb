@@ -87,10 +87,11 @@ Public Class frm_ftp_server
         _ftp_server.GetSetSecurityProtocol = cmb_security_protocol.SelectedItem
         _ftp_server.GetSetUseSpecialCharacterFix = chk_special_character_fix.Checked
 
-        Dim ftp_server_dir As String = Path.Combine(Application.StartupPath, "FTPServer")
-        _tools.XMLSerialize(_ftp_server, Path.Combine(ftp_server_dir, _ftp_server.GetSetName.ToLower & ".xml"))
+        ' The same path as frm_main looks profiles up by, also for a name that begins with "/".
+        Dim ftp_server_dir As String = Path.Combine(Application.StartupPath, "FTPServer") & Path.DirectorySeparatorChar
+        _tools.XMLSerialize(_ftp_server, ftp_server_dir & _ftp_server.GetSetName.ToLower & ".xml")
         If _mod AndAlso Not String.IsNullOrEmpty(old_name) AndAlso old_name.ToLower <> _ftp_server.GetSetName.ToLower Then
-            File.Delete(Path.Combine(ftp_server_dir, old_name.ToLower & ".xml"))
+            File.Delete(ftp_server_dir & old_name.ToLower & ".xml")
         End If
 
         RaiseEvent UpdateFTPServers()
