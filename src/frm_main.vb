@@ -208,20 +208,20 @@ Public Class frm_main
 
     Private Sub VerbindenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerbindenToolStripMenuItem.Click, tree_ftp_server.DoubleClick
 
-        _ftp_client = New SFDL.FTP.FTP.FtpClient
-        _ftp_server = New ConnectionInfo
-
-        If _ftp_client.IsConnected Then
-            _ftp_client.Abort()
-            _ftp_client.Close()
-            _ftp_client.Dispose()
-        End If
-        ' Collected entries belong to the previous server and would be written with the new
-        ' server's connection data.
-        lv_sfdl_container.Items.Clear()
         Dim file_path As String
         file_path = Path.Combine(Application.StartupPath, "FTPServer" & Path.DirectorySeparatorChar & tree_ftp_server.SelectedNode.Text.ToLower & ".xml")
         If File.Exists(file_path) Then
+
+            If _ftp_client.IsConnected Then
+                _ftp_client.Abort()
+                _ftp_client.Close()
+                _ftp_client.Dispose()
+            End If
+            _ftp_client = New SFDL.FTP.FTP.FtpClient
+            _ftp_server = New ConnectionInfo
+            ' Collected entries belong to the previous server and would be written with the new
+            ' server's connection data.
+            lv_sfdl_container.Items.Clear()
 
             _ftp_server = _tools.XMLDeSerialize(_ftp_server, file_path)
 
@@ -273,7 +273,7 @@ Public Class frm_main
                     ' its trailing slash, giving "/pub/linux", and is cut at the last "/" to give
                     ' "/pub". "/pub" becomes empty and is then set to "/". Paths without "/" are
                     ' cut at "\" instead. A path with neither separator makes Remove throw, and
-                    ' the empty Catch below swallows it.
+                    ' the Catch below shows its message.
                     If _lvi.Text = ".." Then
                         Dim _path = String.Empty
                         _path = txt_current_ftp_path.Text
@@ -319,7 +319,7 @@ Public Class frm_main
                     End If
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "Fehler beim wechseln des Verzeichnisses!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
         End If
@@ -491,9 +491,9 @@ Public Class frm_main
                 Dim _list_items As New FileInfo
                 _list_items.GetSetFileFullPath = _item.Text
                 _list_items.GetSetFileName = Path.GetFileName(_item.Text)
-                ' The directory is the full path with the file name removed. Example:
+                ' The directory is the full path with the file name removed from its end. Example:
                 ' "/pub/a/file.bin" with name "file.bin" gives "/pub/a/".
-                _list_items.GetSetDirectoryPath = _list_items.GetSetFileFullPath.Replace(_list_items.GetSetFileName, "").ToString
+                _list_items.GetSetDirectoryPath = _list_items.GetSetFileFullPath.Remove(_list_items.GetSetFileFullPath.Length - _list_items.GetSetFileName.Length).ToString
                 _list_items.GetSetDirectoryRoot = lbl_directory_root.Text
                 ' A size column that is not numeric makes CLng throw, and the Catch reports it as
                 ' a message.
@@ -550,15 +550,16 @@ Public Class frm_main
     Private Sub cmd_change_dir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_change_dir.Click
         If _ftp_client.IsConnected Then
             Try
+                Dim _path As String = txt_current_ftp_path.Text
                 If _ftp_server.GetSetUseSpecialCharacterFix Then
-                    txt_current_ftp_path.Text = txt_current_ftp_path.Text.Replace("ÿ", "ÿÿ")
+                    _path = _path.Replace("ÿ", "ÿÿ")
                 End If
-                _ftp_client.ChangeDirectory(txt_current_ftp_path.Text)
+                _ftp_client.ChangeDirectory(_path)
 
                 bgw_get_dir_list.RunWorkerAsync()
 
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message, "Fehler beim wechseln des Verzeichnisses!", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
         End If
     End Sub
@@ -600,9 +601,10 @@ Public Class frm_main
                     FTPServer.GetSetName = _s
                 End If
                 ' The new file is written before the old one is deleted, so a failed write leaves
-                ' the original profile in place.
-                _tools.XMLSerialize(FTPServer, Path.Combine(Application.StartupPath, "FTPServer" & Path.DirectorySeparatorChar & FTPServer.GetSetName.ToLower & ".xml"))
-                File.Delete(file_path)
+                ' the original profile in place. A name that gives the same file keeps it.
+                Dim new_file_path As String = Path.Combine(Application.StartupPath, "FTPServer" & Path.DirectorySeparatorChar & FTPServer.GetSetName.ToLower & ".xml")
+                _tools.XMLSerialize(FTPServer, new_file_path)
+                If new_file_path <> file_path Then File.Delete(file_path)
                 UpdateFTPServers()
             End If
         Catch ex As Exception
@@ -639,6 +641,10 @@ Public Class frm_main
 
         Dim tmp_ftp_str As String = String.Empty
 
+        If _ftp_client.IsConnected Then
+            _ftp_client.Close()
+            _ftp_client.Dispose()
+        End If
         _ftp_client = New SFDL.FTP.FTP.FtpClient
         _ftp_server = New ConnectionInfo
 
@@ -680,6 +686,10 @@ Public Class frm_main
     Private Sub PassiveModusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PassiveModusToolStripMenuItem.Click
         Dim tmp_ftp_str As String = String.Empty
 
+        If _ftp_client.IsConnected Then
+            _ftp_client.Close()
+            _ftp_client.Dispose()
+        End If
         _ftp_client = New SFDL.FTP.FTP.FtpClient
         _ftp_server = New ConnectionInfo
 

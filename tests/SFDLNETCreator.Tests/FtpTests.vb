@@ -24,6 +24,18 @@ Public Class FtpTests
                                                                         Return _rtb.SelectionColor.Name
                                                                     End Function).ToArray())
         Assert.Equal({"Blue", "Green", "Blue"}, _colors)
+
+        ' A double-click on the root node opens no profile: the connection and the container stay,
+        ' and the next connect closes that connection.
+        Dim _main = App.Main()
+        OnUI(Sub()
+                 _main.lv_sfdl_container.Items.Add("/pub/a.txt").SubItems.Add("6")
+                 _main.tree_ftp_server.SelectedNode = _main.tree_ftp_server.Nodes(0)
+             End Sub)
+        DoubleClick(_main.tree_ftp_server)
+        Assert.Equal(1, OnUI(Function() _main.lv_sfdl_container.Items.Count))
+        Connect("J6 Server", "a.txt")
+        Assert.Contains("221 Goodbye.", Log())
     End Sub
 
     <Fact>
@@ -56,20 +68,21 @@ Public Class FtpTests
 
     <Fact>
     Public Sub J8_QuickConnect_UsesTheModeAndRefusesOtherText()
+        ' Each quick connect closes the connection that is open.
+        WriteProfile("J8 Server", FtpServer.Port())
+        Connect("J8 Server", "a.txt")
         OnUI(Sub() Clipboard.SetText("ftp://" & FtpServer.User & ":" & FtpServer.Password & "@127.0.0.1:" & FtpServer.Port() & "/pub/sub"))
         ClearListAndLog()
         Click(App.Main().ActiveModusToolStripMenuItem)
         WaitListed("b.bin")
         Assert.Contains("EPRT", Log())
-        ' Quick Connect leaves the old client open; when it is collected under Mono while the next
-        ' one connects, that one can stall, so the test disconnects first.
-        Click(App.Main().VerbindungTrennenToolStripMenuItem)
-        WaitFor(Function() Log().Contains("221 Goodbye."))
+        Assert.Contains("221 Goodbye.", Log())
 
         ClearListAndLog()
         Click(App.Main().PassiveModusToolStripMenuItem)
         WaitListed("b.bin")
         Assert.Contains("EPSV", Log())
+        Assert.Contains("221 Goodbye.", Log())
 
         OnUI(Sub() Clipboard.SetText("http://127.0.0.1/"))
         Click(App.Main().ActiveModusToolStripMenuItem)
@@ -131,6 +144,8 @@ Public Class FtpTests
         Click(_main.ZuSFDLContainerHinzufügenToolStripMenuItem)
         WaitFor(Function() OnUI(Function() _main.lv_sfdl_container.Items.Count = 2))
         OnUI(Sub() _main.lv_sfdl_container.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "/pub/sub/b.bin").SubItems(2).Text = "25f9e794323b453885f5181f1b624d0b")
+        ' A file name that also stands in the names of its folders.
+        OnUI(Sub() _main.lv_sfdl_container.Items.Add("/pub/sub/b").SubItems.AddRange({"1", ""}))
 
         Dim _sfdl = CreateSFDL("")
         Dim _connection = _sfdl.GetSetConnectionInfo
@@ -138,11 +153,11 @@ Public Class FtpTests
                      {_connection.GetSetName, _connection.GetSetHost, CStr(_connection.GetSetPort), _connection.GetSetUsername, _connection.GetSetPassword, _connection.GetSetPath})
         Assert.Equal({"Testdateien", "Tester", "4", "False"}, {_sfdl.GetSetDescription, _sfdl.GetsetUploader, CStr(_sfdl.GetSetMaxDownloadThread), CStr(_sfdl.GetSetEncryptet)})
         Dim _entries = _sfdl.GetSetFileInfoList.Select(Function(f) String.Join("|", f.GetSetFileFullPath, f.GetSetFileName, f.GetSetDirectoryPath, f.GetSetDirectoryRoot, f.GetSetFileSize, f.GetSetMD5FileHash)).OrderBy(Function(f) f)
-        Assert.Equal({"/pub/sub/b.bin|b.bin|/pub/sub/|/pub/sub|9|25f9e794323b453885f5181f1b624d0b", "/pub/sub/deep/c.txt|c.txt|/pub/sub/deep/|/pub/sub|3|"}, _entries)
+        Assert.Equal({"/pub/sub/b.bin|b.bin|/pub/sub/|/pub/sub|9|25f9e794323b453885f5181f1b624d0b", "/pub/sub/deep/c.txt|c.txt|/pub/sub/deep/|/pub/sub|3|", "/pub/sub/b|b|/pub/sub/|/pub/sub|1|"}.OrderBy(Function(f) f), _entries)
 
         _sfdl = CreateSFDL("passwort")
         Assert.True(_sfdl.GetSetEncryptet)
-        Assert.Equal({"9", "3"}, _sfdl.GetSetFileInfoList.Select(Function(f) CStr(f.GetSetFileSize)))
+        Assert.Equal({"9", "3", "1"}, _sfdl.GetSetFileInfoList.Select(Function(f) CStr(f.GetSetFileSize)))
     End Sub
 
     <Fact>

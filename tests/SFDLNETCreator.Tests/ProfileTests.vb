@@ -82,6 +82,13 @@ Public Class ProfileTests
         WaitFor(Function() Nodes().Contains("J5 Neu"))
         Assert.False(File.Exists(_file))
         Assert.Equal("J5 Neu", ReadProfile("j5 neu").GetSetName)
+
+        ' Only the letter case changes, so the profile stays in the same file.
+        SelectProfile("J5 Neu")
+        Click(App.Main().UmbennenToolStripMenuItem)
+        AnswerInput("J5 NEU")
+        WaitFor(Function() Nodes().Contains("J5 NEU"))
+        Assert.Equal("J5 NEU", ReadProfile("j5 neu").GetSetName)
     End Sub
 
 End Class
