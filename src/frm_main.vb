@@ -12,7 +12,6 @@ Public Class frm_main
     ''' later.
     ''' </summary>
     Private _ftp_client As New SFDL.FTP.FTP.FtpClient
-    Private _list_ftp_server As New List(Of ConnectionInfo)
     Private _tools As New Tools()
     Private _ftp_server As New ConnectionInfo
 
@@ -42,7 +41,7 @@ Public Class frm_main
                     bgw_get_dir_list.RunWorkerAsync(_ftp_client.CurrentDirectory)
                 End If
             Else
-                MessageBox.Show(e.Error.Message.ToString, "Fehler beim verbinden!", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show(e.Error.Message, "Fehler beim verbinden!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 UpdateFTPLog("Fehler beim verbinden!", Enums.ResponseType.Client)
             End If
 
@@ -72,7 +71,6 @@ Public Class frm_main
             Me.Invoke(New MethodInvoker(Sub() UpdateFTPLog(value, _response_type)))
         Else
             Dim last_position As Int32
-            Dim last_position_2 As Int32
             Select Case _response_type
                 Case Enums.ResponseType.Client
                     last_position = rtb_log.Text.Length
@@ -81,9 +79,9 @@ Public Class frm_main
                     rtb_log.SelectionLength = value.Length
                     rtb_log.SelectionColor = Color.Blue
                 Case Enums.ResponseType.Server
-                    last_position_2 = rtb_log.Text.Length
+                    last_position = rtb_log.Text.Length
                     rtb_log.AppendText(value & vbNewLine)
-                    rtb_log.SelectionStart = last_position_2
+                    rtb_log.SelectionStart = last_position
                     rtb_log.SelectionLength = value.Length
                     rtb_log.SelectionColor = Color.Green
             End Select
@@ -145,7 +143,7 @@ Public Class frm_main
         For Each _file In Directory.GetFiles(Path.Combine(Application.StartupPath, "FTPServer"), "*.xml")
             Try
                 Dim FTPServer As New ConnectionInfo()
-                FTPServer = _tools.XMLDeSerialize(FTPServer, _file.ToString())
+                FTPServer = _tools.XMLDeSerialize(FTPServer, _file)
                 tree_ftp_server.Nodes(0).Nodes.Add(FTPServer.GetSetName)
 
             Catch ex As Exception
@@ -267,16 +265,14 @@ Public Class frm_main
         If Not lv_ftp_server_items.SelectedItems.Count = 0 Then
             Try
                 If lv_ftp_server_items.SelectedItems.Count = 1 Then
-                    Dim _lvi As New ListViewItem
-                    _lvi = lv_ftp_server_items.SelectedItems(0)
+                    Dim _lvi As ListViewItem = lv_ftp_server_items.SelectedItems(0)
                     ' Going up one level works on the text box path. Example: "/pub/linux/" loses
                     ' its trailing slash, giving "/pub/linux", and is cut at the last "/" to give
                     ' "/pub". "/pub" becomes empty and is then set to "/". Paths without "/" are
                     ' cut at "\" instead. A path with neither separator makes Remove throw, and
                     ' the Catch below shows its message.
                     If _lvi.Text = ".." Then
-                        Dim _path = String.Empty
-                        _path = txt_current_ftp_path.Text
+                        Dim _path = txt_current_ftp_path.Text
                         If _path.Contains("/") Then
                             If _path.EndsWith("/") Then
                                 _path = _path.Remove(_path.Length - 1, 1)
@@ -308,11 +304,10 @@ Public Class frm_main
                         ' is the ".." entry. Sub item 4 holds the full server path, which has no
                         ' column and stays hidden.
                         If _lvi.StateImageIndex = 0 Then
-                            current_dir = _lvi.SubItems(4).Text.ToString
+                            current_dir = _lvi.SubItems(4).Text
                             If _ftp_server.GetSetUseSpecialCharacterFix Then
                                 current_dir = current_dir.Replace("ÿ", "ÿÿ")
                             End If
-                            Dim _list As New FtpItemCollection
                             _ftp_client.ChangeDirectory(current_dir)
                             bgw_get_dir_list.RunWorkerAsync()
                         End If
@@ -332,14 +327,9 @@ Public Class frm_main
     ''' runs off the UI thread, so every control update goes through the Invoke helpers.
     ''' </summary>
     Private Sub bgw_get_dir_list_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgw_get_dir_list.DoWork
-        Dim current_dir As String = String.Empty
-        Dim dir_list As New FtpItemCollection()
+        Dim dir_list As FtpItemCollection
 
         ClearFTPItemList()
-
-        If Not e.Argument Is Nothing Then
-            current_dir = e.Argument.ToString
-        End If
 
         Try
             UpdateCurrentFTPDir(_ftp_client.GetWorkingDirectory())
@@ -400,7 +390,7 @@ Public Class frm_main
             For Each _item As ListViewItem In lv_ftp_server_items.SelectedItems
                 If _item.StateImageIndex = 1 Then
                     Dim lv As New ListViewItem
-                    file_path = _item.SubItems(4).Text.ToString
+                    file_path = _item.SubItems(4).Text
                     If _ftp_server.GetSetUseSpecialCharacterFix Then
                         file_path = file_path.Replace("ÿ", "ÿÿ")
                         If lv_sfdl_container.Items.Count = 0 Then
@@ -412,12 +402,12 @@ Public Class frm_main
                         End If
                     End If
                     lv.Text = file_path
-                    lv.SubItems.Add(_item.SubItems(1).Text.ToString)
+                    lv.SubItems.Add(_item.SubItems(1).Text)
                     lv.SubItems.Add(String.Empty)
                     lv_sfdl_container.Items.Add(lv)
                 End If
                 If _item.StateImageIndex = 0 Then
-                    file_path = _item.SubItems(4).Text.ToString
+                    file_path = _item.SubItems(4).Text
                     If _ftp_server.GetSetUseSpecialCharacterFix Then
                         file_path = file_path.Replace("ÿ", "ÿÿ")
                     End If
@@ -493,12 +483,12 @@ Public Class frm_main
                 _list_items.GetSetFileName = Path.GetFileName(_item.Text)
                 ' The directory is the full path with the file name removed from its end. Example:
                 ' "/pub/a/file.bin" with name "file.bin" gives "/pub/a/".
-                _list_items.GetSetDirectoryPath = _list_items.GetSetFileFullPath.Remove(_list_items.GetSetFileFullPath.Length - _list_items.GetSetFileName.Length).ToString
+                _list_items.GetSetDirectoryPath = _list_items.GetSetFileFullPath.Remove(_list_items.GetSetFileFullPath.Length - _list_items.GetSetFileName.Length)
                 _list_items.GetSetDirectoryRoot = lbl_directory_root.Text
                 ' A size column that is not numeric makes CLng throw, and the Catch reports it as
                 ' a message.
-                _list_items.GetSetFileSize = CLng(_item.SubItems.Item(1).Text.ToString)
-                _list_items.GetSetMD5FileHash = _item.SubItems.Item(2).Text.ToString
+                _list_items.GetSetFileSize = CLng(_item.SubItems.Item(1).Text)
+                _list_items.GetSetMD5FileHash = _item.SubItems.Item(2).Text
                 _items.Add(_list_items)
             Next
             _SFDLFile.GetSetFileInfoList = _items
@@ -744,10 +734,9 @@ Public Class frm_main
 
             For Each _node As TreeNode In tree_ftp_server.Nodes(0).Nodes
 
-                Dim _file_path As String = String.Empty
                 Dim _ftp_server As New ConnectionInfo()
 
-                _file_path = Path.Combine(Application.StartupPath, "FTPServer" & Path.DirectorySeparatorChar & _node.Text.ToLower & ".xml")
+                Dim _file_path As String = Path.Combine(Application.StartupPath, "FTPServer" & Path.DirectorySeparatorChar & _node.Text.ToLower & ".xml")
 
                 If File.Exists(_file_path) Then
 
@@ -759,7 +748,7 @@ Public Class frm_main
             Next
 
             rtb_log.Clear()
-            If _ftp_con_list.Count() = 0 Then
+            If _ftp_con_list.Count = 0 Then
                 UpdateFTPLog("Keine FTP Server zum prüfen gefunden...", Enums.ResponseType.Client)
             Else
                 UpdateFTPLog("Prüfe FTP Server...bitte warten...", Enums.ResponseType.Client)
@@ -771,8 +760,7 @@ Public Class frm_main
     End Sub
 
     Private Sub bgw_checkftp_server_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgw_checkftp_server.DoWork
-        Dim _arg_ftp_server As New List(Of ConnectionInfo)
-        _arg_ftp_server = CType(e.Argument, List(Of ConnectionInfo))
+        Dim _arg_ftp_server = CType(e.Argument, List(Of ConnectionInfo))
 
         For Each t As ConnectionInfo In _arg_ftp_server
             Dim _ftp_client As New SFDL.FTP.FTP.FtpClient
@@ -834,8 +822,7 @@ Public Class frm_main
 
     Private Sub bgw_checkftp_server_ProgressChanged(ByVal sender As System.Object, ByVal e As System.ComponentModel.ProgressChangedEventArgs) Handles bgw_checkftp_server.ProgressChanged
 
-        Dim _progress_info As New bgw_ftp_server_progress_info
-        _progress_info = CType(e.UserState, bgw_ftp_server_progress_info)
+        Dim _progress_info = CType(e.UserState, bgw_ftp_server_progress_info)
 
         For Each _node As TreeNode In tree_ftp_server.Nodes(0).Nodes
             ' Results are matched to nodes by display text. Nodes were created from GetSetName in
