@@ -1,6 +1,6 @@
 Partial Public NotInheritable Class AboutBox
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Change the title of the form.
         Dim applicationTitle As String
         ' An empty Title falls back to the assembly name, so the caption still names the program.

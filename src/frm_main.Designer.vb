@@ -72,7 +72,7 @@ Partial Class frm_main
         Me.clh_datei = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.clh_size = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.clh_hash = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.CMS_SDFL_Container = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.CMS_SFDL_Container = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.DateiEntfernenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.MD5HashHinzufügenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LeerenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -91,7 +91,7 @@ Partial Class frm_main
         Me.CMS_list_ftp_items.SuspendLayout()
         Me.Panel1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
-        Me.CMS_SDFL_Container.SuspendLayout()
+        Me.CMS_SFDL_Container.SuspendLayout()
         Me.SuspendLayout()
         '
         'MainMenu
@@ -463,7 +463,7 @@ Partial Class frm_main
         'lv_sfdl_container
         '
         Me.lv_sfdl_container.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.clh_datei, Me.clh_size, Me.clh_hash})
-        Me.lv_sfdl_container.ContextMenuStrip = Me.CMS_SDFL_Container
+        Me.lv_sfdl_container.ContextMenuStrip = Me.CMS_SFDL_Container
         Me.lv_sfdl_container.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lv_sfdl_container.FullRowSelect = True
         Me.lv_sfdl_container.GridLines = True
@@ -489,11 +489,11 @@ Partial Class frm_main
         Me.clh_hash.Text = "MD5 Hash"
         Me.clh_hash.Width = 311
         '
-        'CMS_SDFL_Container
+        'CMS_SFDL_Container
         '
-        Me.CMS_SDFL_Container.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DateiEntfernenToolStripMenuItem, Me.MD5HashHinzufügenToolStripMenuItem, Me.LeerenToolStripMenuItem})
-        Me.CMS_SDFL_Container.Name = "CMS_SDFL_Container"
-        Me.CMS_SDFL_Container.Size = New System.Drawing.Size(193, 70)
+        Me.CMS_SFDL_Container.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DateiEntfernenToolStripMenuItem, Me.MD5HashHinzufügenToolStripMenuItem, Me.LeerenToolStripMenuItem})
+        Me.CMS_SFDL_Container.Name = "CMS_SFDL_Container"
+        Me.CMS_SFDL_Container.Size = New System.Drawing.Size(193, 70)
         '
         'DateiEntfernenToolStripMenuItem
         '
@@ -555,7 +555,7 @@ Partial Class frm_main
         Me.Panel1.PerformLayout()
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
-        Me.CMS_SDFL_Container.ResumeLayout(False)
+        Me.CMS_SFDL_Container.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -587,7 +587,7 @@ Partial Class frm_main
     Friend WithEvents CMS_list_ftp_items As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ZuSFDLContainerHinzufügenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ChecksummeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CMS_SDFL_Container As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CMS_SFDL_Container As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents DateiEntfernenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MD5HashHinzufügenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExtrasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -256,7 +256,7 @@ Public Class frm_main
         UpdateFTPLog(request_text, Enums.ResponseType.Client)
     End Sub
 
-    Private Sub _ftp_client_server_respone_event(ByVal sender As Object, ByVal e As SFDL.FTP.FTP.FtpResponseEventArgs)
+    Private Sub _ftp_client_server_response_event(ByVal sender As Object, ByVal e As SFDL.FTP.FTP.FtpResponseEventArgs)
         UpdateFTPLog(e.Response.Text, Enums.ResponseType.Server)
     End Sub
 
@@ -334,32 +334,32 @@ Public Class frm_main
         Try
             UpdateCurrentFTPDir(_ftp_client.GetWorkingDirectory())
 
-            Dim lv_b As New ListViewItem
-            lv_b.Text = ".."
-            lv_b.StateImageIndex = 2
-            AddListViewItem(lv_b)
+            Dim lv_parent As New ListViewItem
+            lv_parent.Text = ".."
+            lv_parent.StateImageIndex = 2
+            AddListViewItem(lv_parent)
 
             dir_list = _ftp_client.GetDirList()
             For Each item In dir_list
-                Dim lv0 As New ListViewItem
-                lv0.UseItemStyleForSubItems = True
+                Dim lv_item As New ListViewItem
+                lv_item.UseItemStyleForSubItems = True
 
                 ' Item types other than 0 and 1 get no image, so they can be neither opened nor
                 ' added to the download list.
                 Select Case item.ItemType
                     Case 0
-                        lv0.StateImageIndex = 0
+                        lv_item.StateImageIndex = 0
                     Case 1
-                        lv0.StateImageIndex = 1
+                        lv_item.StateImageIndex = 1
                 End Select
 
-                lv0.Text = item.Name
-                lv0.SubItems.Add(item.Size.ToString)
-                lv0.SubItems.Add(CStr(item.Modified))
-                lv0.SubItems.Add(item.Attributes)
-                lv0.SubItems.Add(item.FullPath)
+                lv_item.Text = item.Name
+                lv_item.SubItems.Add(item.Size.ToString)
+                lv_item.SubItems.Add(CStr(item.Modified))
+                lv_item.SubItems.Add(item.Attributes)
+                lv_item.SubItems.Add(item.FullPath)
 
-                AddListViewItem(lv0)
+                AddListViewItem(lv_item)
 
             Next
 
@@ -478,18 +478,18 @@ Public Class frm_main
                 _SFDLFile.GetSetConnectionInfo.GetSetName = "QuickConnect"
             End If
             For Each _item As ListViewItem In lv_sfdl_container.Items
-                Dim _list_items As New FileInfo
-                _list_items.GetSetFileFullPath = _item.Text
-                _list_items.GetSetFileName = Path.GetFileName(_item.Text)
+                Dim _file_info As New FileInfo
+                _file_info.GetSetFileFullPath = _item.Text
+                _file_info.GetSetFileName = Path.GetFileName(_item.Text)
                 ' The directory is the full path with the file name removed from its end. Example:
                 ' "/pub/a/file.bin" with name "file.bin" gives "/pub/a/".
-                _list_items.GetSetDirectoryPath = _list_items.GetSetFileFullPath.Remove(_list_items.GetSetFileFullPath.Length - _list_items.GetSetFileName.Length)
-                _list_items.GetSetDirectoryRoot = lbl_directory_root.Text
+                _file_info.GetSetDirectoryPath = _file_info.GetSetFileFullPath.Remove(_file_info.GetSetFileFullPath.Length - _file_info.GetSetFileName.Length)
+                _file_info.GetSetDirectoryRoot = lbl_directory_root.Text
                 ' A size column that is not numeric makes CLng throw, and the Catch reports it as
                 ' a message.
-                _list_items.GetSetFileSize = CLng(_item.SubItems.Item(1).Text)
-                _list_items.GetSetMD5FileHash = _item.SubItems.Item(2).Text
-                _items.Add(_list_items)
+                _file_info.GetSetFileSize = CLng(_item.SubItems.Item(1).Text)
+                _file_info.GetSetMD5FileHash = _item.SubItems.Item(2).Text
+                _items.Add(_file_info)
             Next
             _SFDLFile.GetSetFileInfoList = _items
             frm_create_sfdl.SFDLFile = _SFDLFile
@@ -583,12 +583,12 @@ Public Class frm_main
             file_path = Path.Combine(Application.StartupPath, "FTPServer" & Path.DirectorySeparatorChar & tree_ftp_server.SelectedNode.Text.ToLower & ".xml")
             If File.Exists(file_path) Then
                 FTPServer = _tools.XMLDeSerialize(FTPServer, file_path)
-                Dim _s As String
-                _s = InputBox("Neuer Name:", "Umbennen", FTPServer.GetSetName)
-                If String.IsNullOrEmpty(_s) Then
+                Dim _new_name As String
+                _new_name = InputBox("Neuer Name:", "Umbennen", FTPServer.GetSetName)
+                If String.IsNullOrEmpty(_new_name) Then
                     Throw New Exception("Neuer Name darf nicht leer sein!")
                 Else
-                    FTPServer.GetSetName = _s
+                    FTPServer.GetSetName = _new_name
                 End If
                 ' The new file is written before the old one is deleted, so a failed write leaves
                 ' the original profile in place. A name that gives the same file keeps it.
@@ -615,7 +615,7 @@ Public Class frm_main
     Private Sub ConnectFTPServer(ByVal _ftp_client As FtpClient, ByVal _auth_required As Boolean, Optional ByVal _username As String = "anonymous", Optional ByVal _password As String = "")
 
         AddHandler _ftp_client.OpenAsyncCompleted, AddressOf _ftp_client_open_async_event
-        AddHandler _ftp_client.ServerResponse, AddressOf _ftp_client_server_respone_event
+        AddHandler _ftp_client.ServerResponse, AddressOf _ftp_client_server_response_event
         AddHandler _ftp_client.ClientRequest, AddressOf _ftp_client_client_request_event
 
         If _auth_required Then
@@ -762,16 +762,16 @@ Public Class frm_main
     Private Sub bgw_checkftp_server_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgw_checkftp_server.DoWork
         Dim _arg_ftp_server = CType(e.Argument, List(Of ConnectionInfo))
 
-        For Each t As ConnectionInfo In _arg_ftp_server
+        For Each _server As ConnectionInfo In _arg_ftp_server
             Dim _ftp_client As New SFDL.FTP.FTP.FtpClient
             Dim _progress_info As New bgw_ftp_server_progress_info()
             Try
-                _progress_info.FTPServerName = t.GetSetName
-                UpdateFTPLog("Teste Server " & t.GetSetName, Enums.ResponseType.Client)
-                _ftp_client.Host = t.GetSetHost
-                _ftp_client.Port = t.GetSetPort
-                _ftp_client.FileTransferType = t.GetSetTransferType
-                _ftp_client.DataTransferMode = t.GetSetTransferMode
+                _progress_info.FTPServerName = _server.GetSetName
+                UpdateFTPLog("Teste Server " & _server.GetSetName, Enums.ResponseType.Client)
+                _ftp_client.Host = _server.GetSetHost
+                _ftp_client.Port = _server.GetSetPort
+                _ftp_client.FileTransferType = _server.GetSetTransferType
+                _ftp_client.DataTransferMode = _server.GetSetTransferMode
                 ' Short timeouts keep one unreachable server from holding up the check of all the
                 ' others.
                 _ftp_client.CommandTimeout = 500
@@ -781,18 +781,18 @@ Public Class frm_main
 
                 ' These defaults only touch the copies loaded for this check. Nothing here writes
                 ' them back to the profile files.
-                If String.IsNullOrEmpty(t.GetSetUsername) Then
-                    t.GetSetUsername = "anonymous"
+                If String.IsNullOrEmpty(_server.GetSetUsername) Then
+                    _server.GetSetUsername = "anonymous"
                 End If
-                If String.IsNullOrEmpty(t.GetSetPassword) Then
-                    t.GetSetPassword = "password"
+                If String.IsNullOrEmpty(_server.GetSetPassword) Then
+                    _server.GetSetPassword = "password"
                 End If
 
-                _ftp_client.Open(t.GetSetUsername, t.GetSetPassword)
-                UpdateFTPLog("Verbindung zum Server " & t.GetSetName & " erfolgreich hergestellt!", Enums.ResponseType.Client)
+                _ftp_client.Open(_server.GetSetUsername, _server.GetSetPassword)
+                UpdateFTPLog("Verbindung zum Server " & _server.GetSetName & " erfolgreich hergestellt!", Enums.ResponseType.Client)
 
-                If Not String.IsNullOrEmpty(t.GetSetPath) Then
-                    _ftp_client.ChangeDirectory(t.GetSetPath)
+                If Not String.IsNullOrEmpty(_server.GetSetPath) Then
+                    _ftp_client.ChangeDirectory(_server.GetSetPath)
                     UpdateFTPLog("Verzeichnis wechsel erfolgreich!", Enums.ResponseType.Client)
                 End If
                 _progress_info.FTPServerStatus = State.OK
