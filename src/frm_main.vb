@@ -344,12 +344,12 @@ Public Class frm_main
                 Dim lv_item As New ListViewItem
                 lv_item.UseItemStyleForSubItems = True
 
-                ' Item types other than 0 and 1 get no image, so they can be neither opened nor
-                ' added to the download list.
+                ' Item types other than Directory and File get no image, so they can be neither
+                ' opened nor added to the download list.
                 Select Case item.ItemType
-                    Case 0
+                    Case FtpItemType.Directory
                         lv_item.StateImageIndex = 0
-                    Case 1
+                    Case FtpItemType.File
                         lv_item.StateImageIndex = 1
                 End Select
 
