@@ -18,7 +18,7 @@ Public Class ContainerTests
     End Sub
 
     <Fact>
-    Public Sub J10_EditContainer_RemoveClearAndRootPath()
+    Public Sub EditContainer_RemoveClearAndRootPath()
         FillContainer("/pub/a.txt", "/pub/b.txt", "/pub/c.txt")
         SelectEntry("/pub/b.txt")
         Click(App.Main().DateiEntfernenToolStripMenuItem)
@@ -35,7 +35,7 @@ Public Class ContainerTests
     End Sub
 
     <Fact>
-    Public Sub J11_AddMD5_RefusesEmptyHashThenFillsTheColumn()
+    Public Sub AddMD5_RefusesEmptyHashThenFillsTheColumn()
         FillContainer("/pub/a.txt", "/pub/b.txt")
         SelectEntry("/pub/b.txt")
         Click(App.Main().MD5HashHinzufügenToolStripMenuItem)

@@ -8,7 +8,7 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J6_Connect_ListsProfilePathAndLogsMaskedDialogue()
+    Public Sub Connect_ListsProfilePathAndLogsMaskedDialogue()
         WriteProfile("J6 Server", FtpServer.Port())
         Connect("J6 Server", "a.txt")
         Assert.Equal({"..", "a.txt", "sub"}, ListedItems().OrderBy(Function(i) i).ToArray())
@@ -39,14 +39,14 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J6_Connect_ToMissingPath_ListsRootInstead()
+    Public Sub Connect_ToMissingPath_ListsRootInstead()
         WriteProfile("J6 Falsch", FtpServer.Port(), "/gibt/es/nicht")
         Connect("J6 Falsch", "pub")
         Assert.Equal("/", OnUI(Function() App.Main().txt_current_ftp_path.Text))
     End Sub
 
     <Fact>
-    Public Sub J7_Browse_FolderParentAndTypedPath()
+    Public Sub Browse_FolderParentAndTypedPath()
         WriteProfile("J7 Server", FtpServer.Port())
         Connect("J7 Server", "a.txt")
         Dim _list = App.Main().lv_ftp_server_items
@@ -67,7 +67,7 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J8_QuickConnect_UsesTheModeAndRefusesOtherText()
+    Public Sub QuickConnect_UsesTheModeAndRefusesOtherText()
         ' Each quick connect closes the connection that is open.
         WriteProfile("J8 Server", FtpServer.Port())
         Connect("J8 Server", "a.txt")
@@ -90,7 +90,7 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J9_AddToContainer_FolderAddsEveryFileBelowIt()
+    Public Sub AddToContainer_FolderAddsEveryFileBelowIt()
         WriteProfile("J9 Server", FtpServer.Port())
         Connect("J9 Server", "a.txt")
         Dim _main = App.Main()
@@ -132,7 +132,7 @@ Public Class FtpTests
     End Function
 
     <Fact>
-    Public Sub J12_CreateSFDL_WritesConnectionAndEntriesAndEncryptsWithPassword()
+    Public Sub CreateSFDL_WritesConnectionAndEntriesAndEncryptsWithPassword()
         Dim _main = App.Main()
         OnUI(Sub() _main.lv_sfdl_container.Items.Clear())
         Click(_main.SFDLDateiErstellenToolStripMenuItem)
@@ -161,7 +161,7 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J13_CheckServers_MarksReachableWrongPathAndClosed()
+    Public Sub CheckServers_MarksReachableWrongPathAndClosed()
         Dim _main = App.Main()
         For Each _file In Directory.GetFiles(ProfileDir, "*.xml")
             File.Delete(_file)
@@ -184,7 +184,7 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J14_CustomCommand_ShowsReplyOrErrorWithoutConnection()
+    Public Sub CustomCommand_ShowsReplyOrErrorWithoutConnection()
         WriteProfile("J14 Server", FtpServer.Port())
         Connect("J14 Server", "a.txt")
         Click(App.Main().BenutzerdefiniertenFTPBefehlSendenToolStripMenuItem)
@@ -199,7 +199,7 @@ Public Class FtpTests
     End Sub
 
     <Fact>
-    Public Sub J15_Disconnect_ClosesAndEmptiesListAndContainer()
+    Public Sub Disconnect_ClosesAndEmptiesListAndContainer()
         WriteProfile("J15 Server", FtpServer.Port())
         Connect("J15 Server", "a.txt")
         OnUI(Sub() App.Main().lv_sfdl_container.Items.Add("/pub/a.txt").SubItems.Add("6"))

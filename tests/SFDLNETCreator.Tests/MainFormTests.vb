@@ -1,7 +1,7 @@
 Public Class MainFormTests
 
     <Fact>
-    Public Sub J1_Start_CreatesFolderAndListsReadableProfiles()
+    Public Sub Start_CreatesFolderAndListsReadableProfiles()
         App.Main()
         Assert.True(Directory.Exists(ProfileDir))
         Assert.Equal("SFDL.NET Creator", OnUI(Function() App.Main().Text))
@@ -18,7 +18,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub J16_Settings_AreOfferedByCreateSFDLAndKept()
+    Public Sub Settings_AreOfferedByCreateSFDLAndKept()
         Click(App.Main().EinstellungenToolStripMenuItem)
         Dim _settings = Dialog(Of frm_settings)()
         Dim _uploader = "Tester " & Guid.NewGuid().ToString("N")
@@ -40,7 +40,7 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
-    Public Sub J17_About_ShowsProductData()
+    Public Sub About_ShowsProductData()
         Click(App.Main().ÜberSFDLNETCreatorToolStripMenuItem)
         Dim _about = Dialog(Of AboutBox)()
         Dim _labels = OnUI(Function() {_about.Text, _about.LabelProductName.Text, _about.LabelVersion.Text, _about.LabelCopyright.Text, _about.LabelCompanyName.Text})
@@ -53,7 +53,7 @@ End Class
 Public Class ExitTests
 
     <Fact>
-    Public Sub J18_Exit_EndsTheProgram()
+    Public Sub Exit_EndsTheProgram()
         Dim _main = App.Main()
         ' A user clicks once the program is idle. Under Mono the quit message can be lost when the X
         ' server still reports windows that the tests before closed a moment ago.

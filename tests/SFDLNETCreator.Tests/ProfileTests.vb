@@ -12,7 +12,7 @@ Public Class ProfileTests
     End Function
 
     <Fact>
-    Public Sub J2_AddProfile_RefusesEmptyNameThenWritesFileAndNode()
+    Public Sub AddProfile_RefusesEmptyNameThenWritesFileAndNode()
         Click(App.Main().FTPServerHinzufügenToolStripMenuItem)
         Dim _dialog = Dialog(Of frm_ftp_server)()
         Click(_dialog.cmd_save)
@@ -38,7 +38,7 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub J3_EditProfile_FillsDialogAndSavesUnderTheNewName()
+    Public Sub EditProfile_FillsDialogAndSavesUnderTheNewName()
         WriteProfile("J3 Server", 2121)
         SelectProfile("J3 Server")
         Click(App.Main().FTPServerBearbeitenToolStripMenuItem)
@@ -59,7 +59,7 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub J4_DeleteProfile_AsksAndRemovesFileAndNode()
+    Public Sub DeleteProfile_AsksAndRemovesFileAndNode()
         Dim _file = WriteProfile("J4 Server", 2121)
         SelectProfile("J4 Server")
         Click(App.Main().LöschenToolStripMenuItem)
@@ -69,7 +69,7 @@ Public Class ProfileTests
     End Sub
 
     <Fact>
-    Public Sub J5_RenameProfile_WritesNewFileAndRefusesEmptyName()
+    Public Sub RenameProfile_WritesNewFileAndRefusesEmptyName()
         Dim _file = WriteProfile("J5 Server", 2121)
         SelectProfile("J5 Server")
         Click(App.Main().UmbennenToolStripMenuItem)
